@@ -198,6 +198,8 @@ Public Class Main
         di = New IO.DirectoryInfo(SEARCHING_ROOT_DIR)
         diar1 = di.GetFiles(MSK)
         For Each dra In diar1
+            ' CANCEL_SEARCH sets the button back to "Search" when Cancel is clicked.
+            If Button4.Text <> "Cancel" Then GoTo cancelsearch
             ' The limit is in bytes. A file exactly at the limit is still searched.
             If dra.Length > FILE_SIZE_LIMIT_IN_BYTES Then
                 Continue For
@@ -248,6 +250,7 @@ Public Class Main
                     diar1 = di.GetFiles(MSK)
 
                     For Each dra In diar1
+                        If Button4.Text <> "Cancel" Then GoTo cancelsearch
                         If dra.Length > FILE_SIZE_LIMIT_IN_BYTES Then
                             Continue For
                         End If
@@ -286,7 +289,7 @@ cancelsearch:
 
 
         rl = I(GetFileContents(fn, fc))
-        If InStr(rl, kw) > 0 Then
+        If InStr(rl, I(kw)) > 0 Then
             Dim fnfnfn As String = dra.FullName
             ' Removing the root leaves the path relative to it. For example, "C:\docs\sub\a.txt"
             ' becomes "sub\a.txt".
