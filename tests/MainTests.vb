@@ -1,8 +1,6 @@
 Imports System.Reflection
 Imports Windows_Grep_Command
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Class MainTests
     Implements IDisposable
 
@@ -48,6 +46,13 @@ Public Class MainTests
         f.tDirectory.Text = directory
         Return Answer(Sub() f.Button4.PerformClick())
     End Function
+
+    ''' <summary>
+    ''' A click on a control that has no PerformClick.
+    ''' </summary>
+    Private Shared Sub Click(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
 
     ''' <summary>
     ''' The file names of the result lines, sorted.
@@ -143,7 +148,7 @@ Public Class MainTests
     <Fact>
     Public Sub TrialRefusesRecursiveSearch()
         Dim f As Main = Start()
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.chkRecursive, {EventArgs.Empty})
+        Click(f.chkRecursive)
         Assert.False(f.chkRecursive.Checked)
         Assert.EndsWith(" - Please upgrade to enable recursive directory searching.", f.RESULTS.Items(0))
         f.chkRecursive.Checked = True
@@ -203,7 +208,7 @@ Public Class MainTests
         Dim f As Main = Start()
         Assert.Empty(Answer(Sub()
                                 f.ORDERBUTTON.PerformClick()
-                                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lblURL, {EventArgs.Empty})
+                                Click(f.lblURL)
                             End Sub))
         Assert.True(f.Visible)
     End Sub
