@@ -14,7 +14,7 @@ Public Class Main
     ''' </summary>
     Public SEARCHING_ROOT_DIR As String = ""
     ''' <summary>
-    ''' Set only in specific-extensions mode, and always with at least two entries.
+    ''' Set only in specific-extensions mode, and always with at least one entry that is not empty.
     ''' IsSearchableExtension reads it only in that mode.
     ''' </summary>
     Public ONLY_SOME_EXTENSIONS() As String
@@ -100,27 +100,29 @@ Public Class Main
         ' Appending a backslash and then collapsing doubles gives exactly one trailing backslash,
         ' whether or not the user typed one. An empty box becomes "\", which the length test below
         ' rejects.
-        SEARCHING_ROOT_DIR = tDirectory.Text & "\"
-        SEARCHING_ROOT_DIR = ReplaceAnyCase(SEARCHING_ROOT_DIR, "\\", "\")
+        Dim root As String = tDirectory.Text & "\"
+        root = ReplaceAnyCase(root, "\\", "\")
 
-        If Len(SEARCHING_ROOT_DIR) < 2 Then
+        If Len(root) < 2 Then
             MsgBox("Please enter a directory to search in.", MsgBoxStyle.Information, "Notice")
             Exit Sub
         End If
 
-        If IO.Directory.Exists(SEARCHING_ROOT_DIR) = False Then
-            MsgBox("Directory not found!" & vbCrLf & vbCrLf & SEARCHING_ROOT_DIR, MsgBoxStyle.Critical, "Notice")
+        If IO.Directory.Exists(root) = False Then
+            MsgBox("Directory not found!" & vbCrLf & vbCrLf & root, MsgBoxStyle.Critical, "Notice")
             Exit Sub
         End If
 
         ' Fewer than four characters means a drive root such as "C:\", which is three characters.
-        If Len(SEARCHING_ROOT_DIR) < 4 Then
-            Dim yesno As Boolean = MsgBox("Are you sure you want to search the ENTIRE drive?" & vbCrLf & vbCrLf & SEARCHING_ROOT_DIR & vbCrLf & vbCrLf & "This may take some time and is usually not recommended.", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Warning") = MsgBoxResult.Yes
+        If Len(root) < 4 Then
+            Dim yesno As Boolean = MsgBox("Are you sure you want to search the ENTIRE drive?" & vbCrLf & vbCrLf & root & vbCrLf & vbCrLf & "This may take some time and is usually not recommended.", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Warning") = MsgBoxResult.Yes
             If yesno = True Then
             Else
                 Exit Sub
             End If
         End If
+        ' A search that is refused above leaves the last list and its root as they were.
+        SEARCHING_ROOT_DIR = root
 
         If IS_TRIAL_VERSION = True Then
             MsgBox("Thank you for trying Windows Grep Command." & vbCrLf & vbCrLf & "This trial is limited in the number of results that will be returned." & vbCrLf & vbCrLf & "Please upgrade for full functionality.", MsgBoxStyle.Information, "Notice")
@@ -174,9 +176,9 @@ Public Class Main
             T = ReplaceAnyCase(T, "  ", " ")
 
             ONLY_SOME_EXTENSIONS = Split(T, " ")
-            ' A single entry switches back to all-files mode, which also hides Panel2 through the
+            ' An empty list switches back to all-files mode, which also hides Panel2 through the
             ' CheckedChanged handler.
-            If UBound(ONLY_SOME_EXTENSIONS) < 1 Then
+            If Trim(T) = "" Then
                 RadioButton1.Checked = True
             End If
         End If
@@ -196,7 +198,12 @@ Public Class Main
         Label10.Text = "Searching " & SEARCHING_ROOT_DIR
 
         di = New IO.DirectoryInfo(SEARCHING_ROOT_DIR)
-        diar1 = di.GetFiles(MSK)
+        Try
+            diar1 = di.GetFiles(MSK)
+        Catch ex As UnauthorizedAccessException
+            Say(ex.Message)
+            GoTo cancelsearch
+        End Try
         For Each dra In diar1
             ' CANCEL_SEARCH sets the button back to "Search" when Cancel is clicked.
             If Button4.Text <> "Cancel" Then GoTo cancelsearch
@@ -247,7 +254,12 @@ Public Class Main
                     thisFold = ReplaceAnyCase(thisFold, "\\", "\")
 
                     di = New IO.DirectoryInfo(thisFold)
-                    diar1 = di.GetFiles(MSK)
+                    Try
+                        diar1 = di.GetFiles(MSK)
+                    Catch ex As UnauthorizedAccessException
+                        ' A subfolder the user cannot read is skipped, as getAllFolders skips it.
+                        Continue For
+                    End Try
 
                     For Each dra In diar1
                         If Button4.Text <> "Cancel" Then GoTo cancelsearch
@@ -478,6 +490,9 @@ cancelsearch:
 
         On Error Resume Next
         Button4.Text = "Search"
+        ' A canceled search runs on until its loop reaches the next file, so the button takes no
+        ' click until the search itself ends with False.
+        Button4.Enabled = Not cancelButtonClicked
         If cancelButtonClicked = True Then
             Say("Search Canceled.")
         End If
@@ -534,7 +549,7 @@ cancelsearch:
         s = SEARCHING_ROOT_DIR & s
         s = ReplaceAnyCase(s, "\\", "\")
         ' Removing the file name leaves the folder, so this opens the folder rather than the file.
-        s = ReplaceAnyCase(s, Filename_Only(s), "")
+        s = Mid(s, 1, Len(s) - Len(Filename_Only(s)))
         Process.Start(s)
     End Sub
 

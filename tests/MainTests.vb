@@ -135,6 +135,9 @@ Public Class MainTests
         f.tTypes.Text = "txt, log"
         Search(f, "some text", dir)
         Assert.Equal({"a.txt"}, Found(f))
+        f.tTypes.Text = "html"
+        Search(f, "some text", dir)
+        Assert.Equal({"e.html"}, Found(f))
     End Sub
 
     <Fact>
@@ -159,10 +162,12 @@ Public Class MainTests
     <Fact>
     Public Sub CancelStopsTheSearch()
         Dim f As Main = Start()
-        AddHandler f.Label3.TextChanged, Sub() If f.Button4.Text = "Cancel" Then f.Button4.PerformClick()
-        Search(f, "some text", Folder("a.txt", "some text", "e.html", "some text"))
+        ' A second click that comes in before the search has stopped starts no other search.
+        AddHandler f.Label3.TextChanged, Sub() If f.Label3.Text = "1" Then f.Button4.PerformClick() : f.Button4.PerformClick()
+        Assert.Single(Search(f, "some text", Folder("a.txt", "some text", "e.html", "some text")))
         Assert.Single(Found(f))
         Assert.Contains(f.RESULTS.Items.Cast(Of String)(), Function(l) l.EndsWith(" - Search Canceled."))
+        Assert.True(f.Button4.Enabled)
     End Sub
 
     <Fact>
