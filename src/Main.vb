@@ -50,7 +50,7 @@ Public Class Main
         OPEN_ORDERING_URL()
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles ORDERBUTTON.Click
+    Private Sub ORDERBUTTON_Click(sender As System.Object, e As System.EventArgs) Handles ORDERBUTTON.Click
         OPEN_ORDERING_URL()
     End Sub
 
@@ -531,7 +531,7 @@ cancelsearch:
         Button1.PerformClick()
     End Sub
 
-    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         On Error Resume Next
         Dim s As String = Trim(RESULTS.Text)
 
