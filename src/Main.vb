@@ -295,18 +295,18 @@ cancelsearch:
     Public Sub ProcessFile(dra As IO.FileInfo, kw As String)
         On Error Resume Next
 
-        Dim rl As String = ""
+        Dim contents As String = ""
         Dim fn As String = dra.FullName
-        Dim fc As String = ""
+        Dim errInfo As String = ""
 
 
-        rl = I(GetFileContents(fn, fc))
-        If InStr(rl, I(kw)) > 0 Then
-            Dim fnfnfn As String = dra.FullName
+        contents = I(GetFileContents(fn, errInfo))
+        If InStr(contents, I(kw)) > 0 Then
+            Dim relativePath As String = dra.FullName
             ' Removing the root leaves the path relative to it. For example, "C:\docs\sub\a.txt"
             ' becomes "sub\a.txt".
-            fnfnfn = ReplaceAnyCase(fnfnfn, SEARCHING_ROOT_DIR, "")
-            Say("[" & dra.Name & "]  in: \" & fnfnfn)
+            relativePath = ReplaceAnyCase(relativePath, SEARCHING_ROOT_DIR, "")
+            Say("[" & dra.Name & "]  in: \" & relativePath)
 
             TOTAL_RESULTS = TOTAL_RESULTS + 1
             Label3.Text = TOTAL_RESULTS
