@@ -354,12 +354,8 @@ cancelsearch:
 
         fn = GetFileExt(fn)
 
-        Dim s As String
-
-        s = fn
-
         ' The labels are lowercase and compared exactly.
-        Select Case s
+        Select Case fn
             Case "exe" : Return True
             Case "scr" : Return True
             Case "dll" : Return True
