@@ -465,16 +465,16 @@ cancelsearch:
     Public Function getAllFolders(directory As String) As String()
         On Error Resume Next
 
-        Dim Folders As New IO.DirectoryInfo(directory)
-        Dim sr As IO.DirectoryInfo
+        Dim parent As New IO.DirectoryInfo(directory)
+        Dim subFolder As IO.DirectoryInfo
         Dim fol As String
         Dim AllDirs(-1) As String
 
-        For Each sr In Folders.GetDirectories
+        For Each subFolder In parent.GetDirectories
             Application.DoEvents()
             ReDim Preserve AllDirs(AllDirs.Length)
-            AllDirs(AllDirs.Length - 1) = sr.FullName
-            For Each fol In getAllFolders(sr.FullName)
+            AllDirs(AllDirs.Length - 1) = subFolder.FullName
+            For Each fol In getAllFolders(subFolder.FullName)
                 ReDim Preserve AllDirs(AllDirs.Length)
                 AllDirs(AllDirs.Length - 1) = fol
             Next
